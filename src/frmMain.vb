@@ -30,7 +30,7 @@ Public Class frmMain
        
     End Sub
 
-    Private Sub cmdOff_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOff.Click
+    Private Sub cmdOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOff.Click
         Try
             If chkClose.Checked = True Then
                 Call Shell("powercfg /hibernate off", AppWinStyle.MinimizedFocus)
